@@ -241,7 +241,9 @@ Error_SH:
 
         Dim SMS_IDs2() As String = Nothing
         Dim Mobiles2() As String = Nothing
-        Return SMS_W.GetReceivedSms2(cSMS_User, cSMS_Pass, Messages, Mobiles, SMS_IDs2, Mobiles2, Reciv_Date)
+        SMS_Recive_Net = SMS_W.GetReceivedSms2(cSMS_User, cSMS_Pass, Messages, Mobiles, Mobiles2, SMS_IDs2, Reciv_Date)
+        SMS_IDs = Array.ConvertAll(SMS_IDs2, Function(id As String) Val(id))
+        Exit Function
 
 Error_SH:
         Return Err.Number

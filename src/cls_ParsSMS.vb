@@ -132,7 +132,9 @@ Error_SH:
         On Error GoTo Error_SH
 
         Dim Date_R() As String = Nothing
-        Return SMS_W.GetReceiveMessages(SMS_User, SMS_Pass, SMS_Number, Messages, Mobiles, Date_R)
+        SMS_Recive_Net = SMS_W.GetReceiveMessages(SMS_User, SMS_Pass, SMS_Number, Messages, Mobiles, Date_R)
+        Reciv_Date = Array.ConvertAll(Date_R, Function(d As String) CDate(d))
+        Exit Function
 
 Error_SH:
         Return Err.Number

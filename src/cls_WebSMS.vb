@@ -85,7 +85,7 @@ Module cls_WebSMS
         Dim recID As Long
         Dim EstimatedPrice As String = Nothing
 
-        SMS_W.sendAsync(SMS_User, SMS_Pass, cMobile, SMS_Number, cMessage)
+        Err_sms = SMS_W.send(SMS_User, SMS_Pass, cMobile, SMS_Number, cMessage, recID, EstimatedPrice)
 
         Return recID
 
@@ -174,7 +174,14 @@ ERR0:
         Dim srvorigAddr() As String = Nothing
         Dim getMessages As SMS_Websms.gMessageArray() = Nothing
 
-        Return SMS_W.getMessages(SMS_User, SMS_Pass, 100, True, "", SMS_Number, recids, getMessages)
+        SMS_Recive_Net = SMS_W.getMessages(SMS_User, SMS_Pass, 100, True, "", SMS_Number, recids, getMessages)
+        ReDim SMS_IDs(recids - 1), Mobiles(recids - 1), Messages(recids - 1), Reciv_Date(recids - 1)
+        For i As Integer = 0 To recids - 1
+            SMS_IDs(i) = getMessages(i).messageId
+            Mobiles(i) = getMessages(i).from
+            Messages(i) = getMessages(i).message
+            Reciv_Date(i) = getMessages(i).date
+        Next
         Exit Function
 ERR0:
         Return Err.Number
