@@ -17,10 +17,6 @@ Module ComRegistration
             Using misc As RegistryKey = key.CreateSubKey("MiscStatus")
                 misc.SetValue("", "131457")
             End Using
-            Using version As RegistryKey = key.CreateSubKey("Version")
-                Dim ver As Version = t.Assembly.GetName().Version
-                version.SetValue("", ver.Major & "." & ver.Minor)
-            End Using
         End Using
     End Sub
 
@@ -31,7 +27,7 @@ Module ComRegistration
     Public Sub UnregisterControl(ByVal t As Type)
         Using key As RegistryKey = Registry.ClassesRoot.OpenSubKey(ClsidKey(t), True)
             If key Is Nothing Then Return
-            For Each name As String In {"Control", "MiscStatus", "Version"}
+            For Each name As String In {"Control", "MiscStatus"}
                 key.DeleteSubKeyTree(name, False)
             Next
         End Using

@@ -128,7 +128,7 @@ Err:    Err_sms = Err.Number
             Mobiles(i) = arr(i).Sender
             Messages(i) = arr(i).SMSPM
             ' The format keeps minutes only, so 3:07:45 becomes 3:07.
-            Reciv_Date(i) = Format(arr(i).TimeStamp, "M/d/yyyy H:mm")
+            Reciv_Date(i) = Format(CDate(arr(i).TimeStamp), "M/d/yyyy H:mm")
         Next
         Return 1
 Err:    Return Err.Number

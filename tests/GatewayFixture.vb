@@ -43,3 +43,12 @@ End Class
 Public Class GatewayCollection
     Implements ICollectionFixture(Of GatewayFixture)
 End Class
+
+Public Module Host
+    ''' <summary>A library object for the service, connected the way a host connects it.</summary>
+    Public Function Connected(ByVal service As Integer, Optional ByVal user As String = "demo", Optional ByVal password As String = "demo123", Optional ByVal line As String = "5000100") As SMS_DLL.SMS_Sender_lib
+        Dim sms As New SMS_DLL.SMS_Sender_lib With {.SMS_Service = service, .SMS_Number = line}
+        Assert.True(sms.SMS_Connect(user, password))
+        Return sms
+    End Function
+End Module
