@@ -1,1 +1,2 @@
 <%@ WebService Language="VB" Class="GatewayStub.NordetorGateway, GatewayStub" %>
+<%-- Stands in for the outside service-3 SMS gateway; the class is in NordetorGateway.vb. --%>

@@ -1,7 +1,3 @@
-Imports System.Web.Services
-Imports System.Web.Services.Protocols
-Imports System.Xml.Serialization
-
 Namespace SMS_Evvilin
 
     ''' <summary>
