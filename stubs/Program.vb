@@ -75,11 +75,6 @@ Public Class WorkerRequest
         Return MyBase.GetKnownRequestHeader(index)
     End Function
 
-    Public Overrides Function GetUnknownRequestHeader(ByVal name As String) As String
-        If String.Equals(name, "SOAPAction", StringComparison.OrdinalIgnoreCase) Then Return soapAction
-        Return Nothing
-    End Function
-
     Public Overrides Function GetUnknownRequestHeaders() As String()()
         If soapAction Is Nothing Then Return New String()() {}
         Return New String()() {New String() {"SOAPAction", soapAction}}
@@ -87,18 +82,6 @@ Public Class WorkerRequest
 
     Public Overrides Function GetPreloadedEntityBody() As Byte()
         Return body
-    End Function
-
-    Public Overrides Function GetPreloadedEntityBodyLength() As Integer
-        Return body.Length
-    End Function
-
-    Public Overrides Function GetTotalEntityBodyLength() As Integer
-        Return body.Length
-    End Function
-
-    Public Overrides Function IsEntireEntityBodyIsPreloaded() As Boolean
-        Return True
     End Function
 
     Public Overrides Sub SendStatus(ByVal statusCode As Integer, ByVal statusDescription As String)
