@@ -59,7 +59,7 @@ Public Class EvvilinGateway
     <WebMethod()>
     Public Function GetReceivedSms2(ByVal pUsername As String, ByVal pPassword As String, <Out()> ByRef pMessages() As String, <Out()> ByRef pFroms() As String, <Out()> ByRef pSmsc() As String, <Out()> ByRef pMessageIds() As String, <Out()> ByRef pEnteredDate() As Date) As Long
         Dim account As Account = Login(pUsername, pPassword)
-        Dim inbox As List(Of Message) = If(account Is Nothing, New List(Of Message), GatewayStore.Inbox(account))
+        Dim inbox As List(Of Message) = GatewayStore.Inbox(account)
         pMessages = inbox.ConvertAll(Function(m) m.Text).ToArray()
         pFroms = inbox.ConvertAll(Function(m) m.Sender).ToArray()
         pSmsc = inbox.ConvertAll(Function(m) m.Recipient).ToArray()

@@ -39,7 +39,7 @@ Public Class FentedorGateway
     Public Function GetSMS(ByVal UserName As String, ByVal Password As String, ByVal Method As String, <Out()> ByRef CountRecive As Integer, <Out()> ByRef ReciveData() As ArrayList) As <SoapElement("Error")> String
         Dim account As Account = Login(UserName, Password)
         If account Is Nothing Then Return "E001"
-        ReciveData = Inbox(account).ConvertAll(Function(m) New ArrayList With {.LineNumber = CInt(m.Recipient), .Sender = m.Sender, .SMSPM = m.Text, .TimeStamp = m.Time.ToString("yyyy-MM-dd HH:mm:ss")}).ToArray()
+        ReciveData = Inbox(account).ConvertAll(Function(m) New ArrayList With {.LineNumber = CInt(m.Recipient), .Sender = m.Sender, .SMSPM = m.Text, .TimeStamp = m.Stamp}).ToArray()
         CountRecive = ReciveData.Length
         Return "E000"
     End Function

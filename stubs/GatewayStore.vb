@@ -13,6 +13,13 @@ Public Class Message
     Public Owner As Account
     Public Sender, Recipient, Text As String
     Public Time As Date
+
+    ''' <summary>The time as the gateways send it.</summary>
+    Public ReadOnly Property Stamp As String
+        Get
+            Return Time.ToString("yyyy-MM-dd HH:mm:ss")
+        End Get
+    End Property
 End Class
 
 Public Module GatewayStore
@@ -51,8 +58,8 @@ Public Module GatewayStore
         Return notDelivered
     End Function
 
-    ''' <summary>The messages sent to the account's line, oldest first.</summary>
+    ''' <summary>The messages sent to the account's line, oldest first; none without an account.</summary>
     Public Function Inbox(ByVal account As Account) As List(Of Message)
-        Return Messages.FindAll(Function(m) m.Recipient = account.Line)
+        Return Messages.FindAll(Function(m) account IsNot Nothing AndAlso m.Recipient = account.Line)
     End Function
 End Module

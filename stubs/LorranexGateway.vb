@@ -59,7 +59,7 @@ Public Class LorranexGateway
         Dim table As New DataTable("sms")
         table.Columns.Add("rowID") : table.Columns.Add("origAddr") : table.Columns.Add("message") : table.Columns.Add("time")
         For Each m As Message In inbox
-            table.Rows.Add(m.Id, m.Sender, m.Text, m.Time.ToString("yyyy-MM-dd HH:mm:ss"))
+            table.Rows.Add(m.Id, m.Sender, m.Text, m.Stamp)
         Next
         Dim data As New DataSet("smsList")
         data.Tables.Add(table)

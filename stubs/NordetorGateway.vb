@@ -30,10 +30,10 @@ Public Class NordetorGateway
     <WebMethod()>
     Public Function GetReceiveMessages(ByVal username As String, ByVal password As String, ByVal toline As String, ByRef messages() As String, ByRef fromnumbers() As String, ByRef receivedates() As String) As wsSendResault
         Dim account As Account = Login(username, password)
-        Dim inbox As List(Of Message) = If(account Is Nothing, New List(Of Message), GatewayStore.Inbox(account))
+        Dim inbox As List(Of Message) = GatewayStore.Inbox(account)
         messages = inbox.ConvertAll(Function(m) m.Text).ToArray()
         fromnumbers = inbox.ConvertAll(Function(m) m.Sender).ToArray()
-        receivedates = inbox.ConvertAll(Function(m) m.Time.ToString("yyyy-MM-dd HH:mm:ss")).ToArray()
+        receivedates = inbox.ConvertAll(Function(m) m.Stamp).ToArray()
         Return If(account Is Nothing, wsSendResault.InvalidLogin, wsSendResault.Success)
     End Function
 End Class

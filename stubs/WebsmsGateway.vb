@@ -60,8 +60,8 @@ Public Class WebsmsGateway
     <WebMethod(), SoapRpcMethod(NS & "#getMessages", RequestNamespace:=NS, ResponseNamespace:=NS)>
     Public Function getMessages(ByVal username As String, ByVal password As String, ByVal time As Integer, ByVal [new] As Boolean, ByVal from As String, ByVal [to] As String, <Out()> ByRef count As Integer, <Out()> ByRef messages() As gMessageArray) As <SoapElement("status")> Integer
         Dim account As Account = Login(username, password)
-        Dim inbox As List(Of Message) = If(account Is Nothing, New List(Of Message), GatewayStore.Inbox(account))
-        messages = inbox.ConvertAll(Function(m) New gMessageArray With {.message = m.Text, .from = m.Sender, .[to] = m.Recipient, .messageId = m.Id, .[date] = m.Time.ToString("yyyy-MM-dd HH:mm:ss")}).ToArray()
+        Dim inbox As List(Of Message) = GatewayStore.Inbox(account)
+        messages = inbox.ConvertAll(Function(m) New gMessageArray With {.message = m.Text, .from = m.Sender, .[to] = m.Recipient, .messageId = m.Id, .[date] = m.Stamp}).ToArray()
         count = messages.Length
         Return If(account Is Nothing, WrongLogin, Done)
     End Function
