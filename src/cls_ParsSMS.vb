@@ -39,17 +39,17 @@ Module cls_ParsSMS
                     strError = "بروز خطا"
                 Case 2
                     strError = "اعتبار حساب کافی نمی باشد"
-                Case 5
+                Case 3
                     strError = "متن پیام معتبر نمی باشد"
-                Case 14
+                Case 4
                     strError = "شماره ارسال کننده نامعتبر است"
-                Case 15
+                Case 5
                     strError = "شماره گیرنده نامعتبر است"
-                Case 16
+                Case 6
                     strError = "نام کاربری و رمز عبور نامعتبر است"
-                Case 17
+                Case 7
                     strError = "مکان ارتباط با سرور فراهم نمی باشد"
-                Case 18
+                Case 8
                     strError = "امکان دسترسی برای شما وجود ندارد"
             End Select
             SMS_Error = strError

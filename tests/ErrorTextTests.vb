@@ -6,7 +6,7 @@ Public Class ErrorTextTests
     <InlineData(0, 18, "نام كاربر و يا كلمه عبور اشتباه است")>
     <InlineData(1, 1, "شماره گيرنده خالي است")>
     <InlineData(2, 14, "اعتبار حساب شما كافي نمي باشد")>
-    <InlineData(3, 16, "نام کاربری و رمز عبور نامعتبر است")>
+    <InlineData(3, 6, "نام کاربری و رمز عبور نامعتبر است")>
     <InlineData(4, 3, "براي این ارسال اعتبار کافی ندارید")>
     Public Sub EachServiceReadsItsOwnTable(ByVal service As Integer, ByVal code As Integer, ByVal text As String)
         Assert.Equal(text, New SMS_DLL.SMS_Sender_lib With {.SMS_Service = service}.SMS_Error(code))

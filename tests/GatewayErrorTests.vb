@@ -4,11 +4,16 @@ Imports Xunit
 <Collection("Gateway")>
 Public Class GatewayErrorTests
     <Theory>
-    <InlineData(0, 18)> <InlineData(1, 18)> <InlineData(3, SMS_DLL.SMS_Nordetor.wsSendResault.InvalidLogin)> <InlineData(4, 1)>
-    Public Sub AWrongPasswordGetsTheGatewaysLoginError(ByVal service As Integer, ByVal code As Integer)
+    <InlineData(0, 18, "نام كاربر و يا كلمه عبور اشتباه است")>
+    <InlineData(1, 18, "نام كاربر و يا كلمه عبور اشتباه است")>
+    <InlineData(3, SMS_DLL.SMS_Nordetor.wsSendResault.InvalidLogin, "نام کاربری و رمز عبور نامعتبر است")>
+    <InlineData(4, 1, "نام کاربري یا رمز عبور اشتباه است")>
+    Public Sub AWrongPasswordGetsTheGatewaysLoginError(ByVal service As Integer, ByVal code As Integer, ByVal text As String)
         Dim err As Integer = -1
-        Assert.Equal(0.0, Connected(service, "demo", "wrong").SMS_Send("09121234567", "hello", err))
+        Dim sender = Connected(service, "demo", "wrong")
+        Assert.Equal(0.0, sender.SMS_Send("09121234567", "hello", err))
         Assert.Equal(code, err)
+        Assert.Equal(text, sender.SMS_Error(err))
     End Sub
 
     <Theory>
