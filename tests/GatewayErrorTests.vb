@@ -10,10 +10,10 @@ Public Class GatewayErrorTests
     <InlineData(4, 1, "نام کاربري یا رمز عبور اشتباه است")>
     Public Sub AWrongPasswordGetsTheGatewaysLoginError(ByVal service As Integer, ByVal code As Integer, ByVal text As String)
         Dim err As Integer = -1
-        Dim sender = Connected(service, "demo", "wrong")
-        Assert.Equal(0.0, sender.SMS_Send("09121234567", "hello", err))
+        Dim sms As SMS_DLL.SMS_Sender_lib = Connected(service, "demo", "wrong")
+        Assert.Equal(0.0, sms.SMS_Send("09121234567", "hello", err))
         Assert.Equal(code, err)
-        Assert.Equal(text, sender.SMS_Error(err))
+        Assert.Equal(text, sms.SMS_Error(err))
     End Sub
 
     <Theory>
