@@ -78,6 +78,23 @@ Public Class GatewayJobTests
     End Sub
 
     <Fact>
+    Public Sub ServiceFoursClientHandsTheInboxToItsCompletionEvent()
+        Dim err As Integer
+        Dim text As String = "note " & Guid.NewGuid().ToString()
+        Connected(4).SMS_Send("5000100", text, err)
+        Dim client As New SMS_DLL.SMS_Fentedor.SMSWebService
+        Dim done As New Threading.ManualResetEventSlim
+        Dim received As SMS_DLL.SMS_Fentedor.GetSMSCompletedEventArgs = Nothing
+        AddHandler client.GetSMSCompleted, Sub(sender, e)
+                                               received = e
+                                               done.Set()
+                                           End Sub
+        client.GetSMSAsync("demo", "demo123", "1")
+        Assert.True(done.Wait(30000))
+        Assert.Contains(text, received.ReciveData.Select(Function(m) m.SMSPM))
+    End Sub
+
+    <Fact>
     Public Sub ServiceFourDecodesUtf8Base64TextBeforeSending()
         Dim sms As SMS_DLL.SMS_Sender_lib = Connected(4)
         Dim err As Integer

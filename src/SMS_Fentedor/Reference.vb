@@ -205,9 +205,8 @@ Namespace SMS_Fentedor
             Dim results() As Object = Me.Invoke("GetSMS", New Object() {UserName, Password, Method})
             ' With Option Strict Off, a missing count converts to 0 rather than throwing.
             CountRecive = CType(results(1),Integer)
-            ' This property is an array of the local ArrayList class, while
-            ' GetSMSCompletedEventArgs.ReciveData casts the same result slot to a single
-            ' ArrayList.
+            ' This property is an array of the local ArrayList class, as is
+            ' GetSMSCompletedEventArgs.ReciveData, which reads the same result slot.
             ReciveData = CType(results(2),ArrayList())
             Return CType(results(0),String)
         End Function
@@ -537,10 +536,10 @@ Namespace SMS_Fentedor
         End Property
         
         '''<remarks/>
-        Public ReadOnly Property ReciveData() As ArrayList
+        Public ReadOnly Property ReciveData() As ArrayList()
             Get
                 Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(2),ArrayList)
+                Return CType(Me.results(2),ArrayList())
             End Get
         End Property
     End Class
