@@ -178,7 +178,7 @@ Error_SH:
         Dim SMS_StatusS() As Integer
         Dim RepeatCounter As Object
         Dim SMS_ID() As Long
-        Dim Len_True As Integer = 90
+        Dim Len_True As Integer = Len_Send
 
         ReDim SMS_ID(UBound(SMS_IDs))
         For RepeatCounter = 0 To UBound(SMS_IDs)
