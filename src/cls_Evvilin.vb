@@ -240,8 +240,8 @@ Error_SH:
         On Error GoTo Error_SH
 
         Dim SMS_IDs2() As String = Nothing
-        Dim Mobiles2() As String = Nothing
-        SMS_Recive_Net = SMS_W.GetReceivedSms2(cSMS_User, cSMS_Pass, Messages, Mobiles, Mobiles2, SMS_IDs2, Reciv_Date)
+        Dim Smsc() As String = Nothing
+        SMS_Recive_Net = SMS_W.GetReceivedSms2(cSMS_User, cSMS_Pass, Messages, Mobiles, Smsc, SMS_IDs2, Reciv_Date)
         SMS_IDs = Array.ConvertAll(SMS_IDs2, Function(id As String) Val(id))
         Exit Function
 
