@@ -70,11 +70,11 @@ Module cls_Fentedor
     End Function
 
     Public Function SMS_Send(ByVal cMobile As String, ByVal cMessage As String, ByRef Err_sms As Integer) As Double
-        Dim Err As String = ""
+        Dim SendCount As String = ""
         cMessage = DecodeUTF8Base64(cMessage)
         ' The reply code loses its "E00" prefix before becoming an integer, e.g. "E003" becomes 3,
         ' which SMS_Error can map.
-        Err_sms = Replace(SMS_W.SENDSMS(SMS_User, SMS_Pass, SMS_Number, cMobile, cMessage, Now(), Now(), 1, Err, SMS_Send), "E00", "")
+        Err_sms = Replace(SMS_W.SENDSMS(SMS_User, SMS_Pass, SMS_Number, cMobile, cMessage, Now(), Now(), 1, SendCount, SMS_Send), "E00", "")
     End Function
     ''' <summary>
     ''' Messages is read by the same index as Mobiles and must be at least as long. On any error the
@@ -88,8 +88,8 @@ Module cls_Fentedor
             Datas(i).Reciver = Mobiles(i)
             Datas(i).SMSMSG = DecodeUTF8Base64(Messages(i))
         Next
-        Dim reies As Integer, str_Ids As String = Nothing
-        reies = Replace(SMS_W.SendVariableData(SMS_User, SMS_Pass, SMS_Number, Datas, Now(), Now(), 1, "", str_Ids), "E00", "")
+        Dim Err_Number As Integer, str_Ids As String = Nothing
+        Err_Number = Replace(SMS_W.SendVariableData(SMS_User, SMS_Pass, SMS_Number, Datas, Now(), Now(), 1, "", str_Ids), "E00", "")
         ' Ids arrive comma-separated, e.g. "101,102" gives {101, 102}. SMS_IDs stays unchanged
         ' when none are returned.
         If str_Ids <> Nothing Then
@@ -99,7 +99,7 @@ Module cls_Fentedor
                 SMS_IDs(i) = Val(arr(i))
             Next
         End If
-        Return reies
+        Return Err_Number
 Err:    Return Err.Number
     End Function
 
