@@ -138,24 +138,24 @@ ERR0:
 
     Public Function SMS_Send_Array_Net_No_Split(ByRef Mobiles() As String, ByRef Messages() As String, ByRef SMS_IDs() As Double) As Integer
         On Error GoTo ERR0
-        Dim AllWavs() As String
+        Dim Replies() As String
         Dim recids() As Long
 
         ' One True flag per recipient, passed alongside the arrays.
-        Dim b(Mobiles.Length - 1) As Boolean
+        Dim Farsi(Mobiles.Length - 1) As Boolean
         For i As Integer = 0 To Mobiles.Length - 1
-            b(i) = True
+            Farsi(i) = True
         Next
 
-        AllWavs = SMS_W.doSendArraySMS(SMS_User, SMS_Pass, SMS_Number, Mobiles, Messages, b)
+        Replies = SMS_W.doSendArraySMS(SMS_User, SMS_Pass, SMS_Number, Mobiles, Messages, Farsi)
         ' Each reply is parsed on its own, so a failed message leaves 0 at its index.
-        ReDim SMS_IDs(AllWavs.Length - 1)
-        For k As Integer = 0 To AllWavs.Length - 1
-            SMS_IDs(k) = XML_Read(AllWavs(k))
+        ReDim SMS_IDs(Replies.Length - 1)
+        For k As Integer = 0 To Replies.Length - 1
+            SMS_IDs(k) = XML_Read(Replies(k))
         Next
         ' Returns 2 only when no replies came back; otherwise the function falls through and
         ' returns 0.
-        If AllWavs.Length <= 0 Then Return 2
+        If Replies.Length <= 0 Then Return 2
         Exit Function
 ERR0:
         Return Err.Number
