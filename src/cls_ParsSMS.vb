@@ -75,9 +75,9 @@ Module cls_ParsSMS
     ''' </summary>
     Public Function SMS_Send(ByVal cMobile As String, ByVal cMessage As String, ByRef Err_sms As Integer) As Double
         Dim SMS_Sent() As Long = Nothing
-        Dim CellChange(0) As String
-        CellChange(0) = cMobile
-        Err_sms = SMS_W.SendSMS(SMS_User, SMS_Pass, SMS_Number, CellChange, cMessage, SMS_Sent)
+        Dim Mobile(0) As String
+        Mobile(0) = cMobile
+        Err_sms = SMS_W.SendSMS(SMS_User, SMS_Pass, SMS_Number, Mobile, cMessage, SMS_Sent)
         Return SMS_Sent(0)
     End Function
     ''' <summary>
