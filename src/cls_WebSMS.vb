@@ -83,9 +83,9 @@ Module cls_WebSMS
     Public Function SMS_Send(ByVal cMobile As String, ByVal cMessage As String, ByRef Err_sms As Integer) As Double
 
         Dim recID As Long
-        Dim EstimatedPrice As String = Nothing
+        Dim Status_Message As String = Nothing
 
-        Err_sms = SMS_W.send(SMS_User, SMS_Pass, cMobile, SMS_Number, cMessage, recID, EstimatedPrice)
+        Err_sms = SMS_W.send(SMS_User, SMS_Pass, cMobile, SMS_Number, cMessage, recID, Status_Message)
 
         Return recID
 
@@ -169,14 +169,14 @@ ERR0:
 
     Public Function SMS_Recive_Net(ByRef SMS_IDs() As Double, ByRef Mobiles() As String, ByRef Messages() As String, ByRef Reciv_Date() As Date) As Integer
         On Error GoTo ERR0
-        Dim recids As Long
+        Dim SMS_Count As Long
 
         Dim srvorigAddr() As String = Nothing
         Dim getMessages As SMS_Websms.gMessageArray() = Nothing
 
-        SMS_Recive_Net = SMS_W.getMessages(SMS_User, SMS_Pass, 100, True, "", SMS_Number, recids, getMessages)
-        ReDim SMS_IDs(recids - 1), Mobiles(recids - 1), Messages(recids - 1), Reciv_Date(recids - 1)
-        For i As Integer = 0 To recids - 1
+        SMS_Recive_Net = SMS_W.getMessages(SMS_User, SMS_Pass, 100, True, "", SMS_Number, SMS_Count, getMessages)
+        ReDim SMS_IDs(SMS_Count - 1), Mobiles(SMS_Count - 1), Messages(SMS_Count - 1), Reciv_Date(SMS_Count - 1)
+        For i As Integer = 0 To SMS_Count - 1
             SMS_IDs(i) = getMessages(i).messageId
             Mobiles(i) = getMessages(i).from
             Messages(i) = getMessages(i).message
