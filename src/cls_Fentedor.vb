@@ -120,7 +120,7 @@ Err:    Err_sms = Err.Number
         Dim Err_sms As Integer
         On Error GoTo Err
         Dim arr() As SMS_Fentedor.ArrayList = Nothing
-        Dim flag As String = SMS_W.GetSMS(SMS_User, SMS_Pass, 1, Err_sms, arr)
+        SMS_W.GetSMS(SMS_User, SMS_Pass, 1, Err_sms, arr)
         ' Nothing as an Integer result is 0.
         If arr Is Nothing Then Return Nothing
         ReDim Reciv_Date(0 To arr.Length - 1), Mobiles(0 To arr.Length - 1), Messages(0 To arr.Length - 1)
@@ -149,8 +149,7 @@ Err:    Return Err.Number
             orgstr = Replace(orgstr, " =?UTF-8?B?", "")
             orgstr = Replace(orgstr, "?=", "")
             Dim bytes() As Byte = Convert.FromBase64String(orgstr)
-            Dim newstr As String = System.Text.Encoding.UTF8.GetString(bytes)
-            Return newstr
+            Return System.Text.Encoding.UTF8.GetString(bytes)
         Else
             Return orgstr
         End If

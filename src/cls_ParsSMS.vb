@@ -113,7 +113,6 @@ Error_SH:
     Public Function SMS_Status(ByRef SMS_IDs() As Double, ByRef Err_sms As Integer) As Integer()
         On Error GoTo Error_SH
 
-        Dim SMS_StatusS() As Integer = Nothing
         Dim RepeatCounter As Integer
         Dim SMS_ID() As Long
 
@@ -122,8 +121,7 @@ Error_SH:
             SMS_ID(RepeatCounter) = Val(SMS_IDs(RepeatCounter))
         Next
 
-        SMS_StatusS = SMS_W.GetMultiStatus(SMS_User, SMS_Pass, SMS_ID)
-        Return SMS_StatusS
+        Return SMS_W.GetMultiStatus(SMS_User, SMS_Pass, SMS_ID)
 
 Error_SH:
         Err_sms = Err.Number

@@ -156,10 +156,8 @@ ERR0:
         Next
 
         Err_sms = SMS_W.getMessageStatuses(SMS_User, SMS_Pass, recids, retcode)
-        Dim retc As Integer() = Nothing
 
-        retc = Array.ConvertAll(retcode, Function(code As Long) CInt(code))
-        Return retc
+        Return Array.ConvertAll(retcode, Function(code As Long) CInt(code))
         Exit Function
 
 ERR0:
@@ -171,7 +169,6 @@ ERR0:
         On Error GoTo ERR0
         Dim SMS_Count As Long
 
-        Dim srvorigAddr() As String = Nothing
         Dim getMessages As SMS_Websms.gMessageArray() = Nothing
 
         SMS_Recive_Net = SMS_W.getMessages(SMS_User, SMS_Pass, 100, True, "", SMS_Number, SMS_Count, getMessages)
