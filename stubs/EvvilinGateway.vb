@@ -3,6 +3,8 @@
 ' Codes follow cls_Evvilin.SMS_Error: 0 done, 1 empty recipient, 18 wrong user or password.
 Imports System.Runtime.InteropServices
 Imports System.Web.Services
+Imports SMS_Status_Delivery = SMS_DLL.SMS_Sender_lib.SMS_Status_Delivery
+Imports SMS_Status_Delivery_MCI = SMS_DLL.SMS_Sender_lib.SMS_Status_Delivery_MCI
 
 <WebService([Namespace]:="http://www.mellezo.ir/"), WebServiceBinding(Name:="FentedorSmsSoap", [Namespace]:="http://www.mellezo.ir/")>
 Public Class EvvilinGateway
@@ -39,13 +41,13 @@ Public Class EvvilinGateway
     ''' <summary>SMS_Status_Delivery: Recive (2) or Not_Recive (3); -1 for an unknown ID.</summary>
     <WebMethod()>
     Public Function GetMessageStatus(ByVal pUsername As String, ByVal pPassword As String, ByVal pMessageIds() As Long, <Out()> ByRef pStatuses() As Integer) As Long
-        Return Statuses(pUsername, pPassword, pMessageIds, pStatuses, 2, 3, -1)
+        Return Statuses(pUsername, pPassword, pMessageIds, pStatuses, SMS_Status_Delivery.Recive, SMS_Status_Delivery.Not_Recive, -1)
     End Function
 
     ''' <summary>SMS_Status_Delivery_MCI: Recive_MCI (8) or Not_Recive_MCI (16); Fail (2) for an unknown ID.</summary>
     <WebMethod()>
     Public Function GetRealMessageStatuses(ByVal pUsername As String, ByVal pPassword As String, ByVal pMessageIds() As Long, <Out()> ByRef pStatuses() As Integer) As Long
-        Return Statuses(pUsername, pPassword, pMessageIds, pStatuses, 8, 16, 2)
+        Return Statuses(pUsername, pPassword, pMessageIds, pStatuses, SMS_Status_Delivery_MCI.Recive_MCI, SMS_Status_Delivery_MCI.Not_Recive_MCI, SMS_Status_Delivery_MCI.Fail)
     End Function
 
     Private Function Statuses(ByVal user As String, ByVal password As String, ByVal ids() As Long, ByRef result() As Integer, ByVal delivered As Integer, ByVal notDelivered As Integer, ByVal unknown As Integer) As Long

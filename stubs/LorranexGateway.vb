@@ -3,6 +3,7 @@
 ' "Send OK." and XML with ReturnIDs; a failed send answers "Send Error." and the code of
 ' cls_Lorranex.SMS_Error (1 empty recipient, 18 wrong user or password).
 Imports System.Web.Services
+Imports SMS_Status_Delivery = SMS_DLL.SMS_Sender_lib.SMS_Status_Delivery
 
 <WebService([Namespace]:="http://tempuri.org/"), WebServiceBinding(Name:="smsSoap", [Namespace]:="http://tempuri.org/")>
 Public Class LorranexGateway
@@ -44,7 +45,7 @@ Public Class LorranexGateway
         Dim owner As Account = Accounts.Find(Function(a) a.User = uUsername)
         Dim reply As String = ""
         For Each id As String In uReturnIDs.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
-            reply &= Status(owner, CLng(Val(id)), 2, 3, -1) & ";"
+            reply &= Status(owner, CLng(Val(id)), SMS_Status_Delivery.Recive, SMS_Status_Delivery.Not_Recive, -1) & ";"
         Next
         Return reply
     End Function

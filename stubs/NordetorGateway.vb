@@ -2,6 +2,7 @@
 ' document/literal, namespace http://tempuri.org/, the operations that cls_ParsSMS calls.
 ' Results are SMS_Nordetor.wsSendResault values.
 Imports System.Web.Services
+Imports SMS_Status_Delivery = SMS_DLL.SMS_Sender_lib.SMS_Status_Delivery
 Imports wsSendResault = SMS_DLL.SMS_Nordetor.wsSendResault
 
 <WebService([Namespace]:="http://tempuri.org/"), WebServiceBinding(Name:="WebServiceSoap", [Namespace]:="http://tempuri.org/")>
@@ -24,7 +25,7 @@ Public Class NordetorGateway
     <WebMethod()>
     Public Function GetMultiStatus(ByVal username As String, ByVal password As String, ByVal MessageIDs() As Long) As Integer()
         Dim account As Account = Login(username, password)
-        Return Array.ConvertAll(MessageIDs, Function(id) Status(account, id, 2, 3, -1))
+        Return Array.ConvertAll(MessageIDs, Function(id) Status(account, id, SMS_Status_Delivery.Recive, SMS_Status_Delivery.Not_Recive, -1))
     End Function
 
     <WebMethod()>

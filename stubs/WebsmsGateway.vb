@@ -6,6 +6,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 Imports SMS_DLL.SMS_Websms
+Imports SMS_Status_Delivery = SMS_DLL.SMS_Sender_lib.SMS_Status_Delivery
 
 <WebService([Namespace]:=WebsmsGateway.NS), WebServiceBinding(Name:="samWSDLBinding", [Namespace]:=WebsmsGateway.NS), SoapRpcService()>
 Public Class WebsmsGateway
@@ -52,7 +53,7 @@ Public Class WebsmsGateway
     <WebMethod(), SoapRpcMethod(NS & "#getMessageStatuses", RequestNamespace:=NS, ResponseNamespace:=NS)>
     Public Function getMessageStatuses(ByVal username As String, ByVal password As String, ByVal identifiers() As Long, <Out()> ByRef statuses() As Long) As <SoapElement("status")> Integer
         Dim account As Account = Login(username, password)
-        statuses = Array.ConvertAll(identifiers, Function(id) CLng(Status(account, id, 2, 3, -1)))
+        statuses = Array.ConvertAll(identifiers, Function(id) CLng(Status(account, id, SMS_Status_Delivery.Recive, SMS_Status_Delivery.Not_Recive, -1)))
         Return If(account Is Nothing, WrongLogin, Done)
     End Function
 
