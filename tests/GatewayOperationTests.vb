@@ -1,8 +1,8 @@
 Imports Xunit
 
-''' <summary>Each job of the library through SMS_Sender_lib, against the gateway replacement.</summary>
+''' <summary>Each operation of the library through SMS_Sender_lib, against the gateway replacement.</summary>
 <Collection("Gateway")>
-Public Class GatewayJobTests
+Public Class GatewayOperationTests
     <Theory>
     <InlineData(0)> <InlineData(1)> <InlineData(2)> <InlineData(3)> <InlineData(4)>
     Public Sub SendsOneSmsAndGetsItsId(ByVal service As Integer)
