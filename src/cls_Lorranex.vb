@@ -139,7 +139,6 @@ ERR0:
     Public Function SMS_Send_Array_Net_No_Split(ByRef Mobiles() As String, ByRef Messages() As String, ByRef SMS_IDs() As Double) As Integer
         On Error GoTo ERR0
         Dim Replies() As String
-        Dim recids() As Long
 
         ' One True flag per recipient, passed alongside the arrays.
         Dim Farsi(Mobiles.Length - 1) As Boolean
